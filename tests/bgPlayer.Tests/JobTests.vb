@@ -123,16 +123,16 @@ Public Class JobTests
     Public Sub NotifyModePlaysTheNamedSoundAndEnds()
         Dim folder As String = NewFolder()
         Dim name As String = WriteSound()
+        Dim played As String = Path.Combine(folder, Guid.Empty.ToString() & ".wav")
         Try
             For Each sound As String In {"Missing" & name, name}
                 Using bgPlayer As Process = RunBgPlayer(folder, sound)
                     Assert.True(bgPlayer.WaitForExit(30000))
                     Assert.Equal(0, bgPlayer.ExitCode)
                 End Using
-                Dim played As String = Path.Combine(folder, Guid.Empty.ToString() & ".wav")
                 Assert.Equal(sound = name, IO.File.Exists(played))
             Next
-            AssertPlayed(Path.Combine(folder, Guid.Empty.ToString() & ".wav"), 1)
+            AssertPlayed(played, 1)
         Finally
             IO.File.Delete(Path.Combine(ExeDir, name & ".wav"))
             Directory.Delete(folder, True)
