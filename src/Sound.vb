@@ -44,18 +44,18 @@ Public Class Sound
 
             Using driverOut As NAudio.Wave.DirectSoundOut = New NAudio.Wave.DirectSoundOut(My.Settings.DeviceGUID)
 
-                Dim reader As AudioFileReader = New AudioFileReader(file)
-                reader.Volume = My.Settings.Volume
-                driverOut.Init(reader)
-                driverOut.Play()
+                Using reader As AudioFileReader = New AudioFileReader(file)
+                    reader.Volume = My.Settings.Volume
+                    driverOut.Init(reader)
+                    driverOut.Play()
 
-                ' Blocks the caller until playback stops; the 1 ms sleep yields the CPU between
-                ' checks.
-                While driverOut.PlaybackState = PlaybackState.Playing
-                    Threading.Thread.Sleep(1)
-                End While
+                    ' Blocks the caller until playback stops; the 1 ms sleep yields the CPU between
+                    ' checks.
+                    While driverOut.PlaybackState = PlaybackState.Playing
+                        Threading.Thread.Sleep(1)
+                    End While
 
-                reader.Dispose()
+                End Using
 
             End Using
 
