@@ -42,7 +42,7 @@ Public Class Sound
 
         Try
 
-            Using driverOut As NAudio.Wave.DirectSoundOut = New NAudio.Wave.DirectSoundOut(My.Settings.DeviceGUID)
+            Using driverOut As DirectSoundOut = New DirectSoundOut(My.Settings.DeviceGUID)
 
                 Using reader As AudioFileReader = New AudioFileReader(file)
                     reader.Volume = My.Settings.Volume
