@@ -6,8 +6,8 @@ Namespace My
             ' Any argument means notify-only mode: play that sound and End before the settings
             ' window appears.
             If Command() <> "" Then
-                Dim FileName As String = Global.bgPlayer.Sound.GetFilename(Command())
-                Global.bgPlayer.Sound.Play(FileName)
+                Dim FileName As String = Sound.GetFilename(Command())
+                Sound.Play(FileName)
                 End
             End If
         End Sub
